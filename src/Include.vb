@@ -1,4 +1,4 @@
-Module Include
+Public Module Include
     ''' <summary>
     ''' Set only by FrmMain's button handlers and never reset there.
     ''' </summary>
