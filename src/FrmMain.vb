@@ -142,7 +142,7 @@ Public Class FrmMain
                 Btn_dsp(CpCont) = Btn_gm(Btn_no)
                 Btn_gm(Btn_no).Visible = True
             Case MsgBoxStyle.AbortRetryIgnore
-                Btn_no = 6
+                Btn_no = 4
                 ReDim Preserve Btn_dsp(CpCont)
                 Btn_dsp(CpCont) = Btn_gm(Btn_no)
                 Btn_gm(Btn_no).Visible = True
@@ -154,7 +154,7 @@ Public Class FrmMain
                 Btn_gm(Btn_no).Visible = True
                 CpCont += 1
 
-                Btn_no = 4
+                Btn_no = 6
                 ReDim Preserve Btn_dsp(CpCont)
                 Btn_dsp(CpCont) = Btn_gm(Btn_no)
                 Btn_gm(Btn_no).Visible = True

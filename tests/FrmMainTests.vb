@@ -36,7 +36,7 @@ Public Class FrmMainTests
     <InlineData(MsgBoxStyle.YesNo, "はい,いいえ")>
     <InlineData(MsgBoxStyle.YesNoCancel, "はい,いいえ,キャンセル")>
     <InlineData(MsgBoxStyle.RetryCancel, "再試行,キャンセル")>
-    <InlineData(MsgBoxStyle.AbortRetryIgnore, "無視,再試行,中止")>
+    <InlineData(MsgBoxStyle.AbortRetryIgnore, "中止,再試行,無視")>
     <InlineData(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "OK")>
     Sub Style_shows_its_buttons_in_one_row_at_the_bottom_right(BStyle As MsgBoxStyle, Labels As String)
         Using frm = Open(BStyle, MsgBoxStyle.OkOnly)
@@ -111,9 +111,9 @@ Public Class FrmMainTests
     <InlineData(MsgBoxStyle.OkCancel, 1, MsgBoxResult.Cancel)>
     <InlineData(MsgBoxStyle.YesNo, 0, MsgBoxResult.Yes)>
     <InlineData(MsgBoxStyle.YesNo, 1, MsgBoxResult.No)>
-    <InlineData(MsgBoxStyle.AbortRetryIgnore, 0, MsgBoxResult.Ignore)>
+    <InlineData(MsgBoxStyle.AbortRetryIgnore, 0, MsgBoxResult.Abort)>
     <InlineData(MsgBoxStyle.AbortRetryIgnore, 1, MsgBoxResult.Retry)>
-    <InlineData(MsgBoxStyle.AbortRetryIgnore, 2, MsgBoxResult.Abort)>
+    <InlineData(MsgBoxStyle.AbortRetryIgnore, 2, MsgBoxResult.Ignore)>
     Sub Click_stores_the_answer_in_res_and_closes(BStyle As MsgBoxStyle, Position As Integer, Answer As MsgBoxResult)
         res = 0
         Using frm = Open(BStyle, MsgBoxStyle.OkOnly)
